@@ -91,7 +91,7 @@ Public Class peldaNia
                 End If
             Next
             Period.calcWidth(pageWidth)
-            py = py + (p.DrawFirstLine(e, py) + 1)
+            py = py + (periods(0).DrawFirstLine(e, py) + 1)
             For Each p In periods
                 py = py + (p.DrawPeriod(e, py) + 1)
             Next
@@ -342,7 +342,7 @@ Public Class Period
     End Sub
 
     Public Shared Sub calcWidth(ByVal pageWidth As Integer)
-        width = 21 * largeur + largeurYears
+        width = 22 * largeur + largeurYears
         Period.margeX = CInt((pageWidth - width) / 2)
     End Sub
 
@@ -355,7 +355,7 @@ Public Class Period
         Dim days() As String
 
         days = getFirstLine()
-        For i = 0 To 20
+        For i = 0 To 21
             Dim r As New Rectangle(x, y, largeurCell, hauteurCell)
             Dim rf As New RectangleF(x, y, largeurCell, hauteurCell)
             e.DrawRectangle(Pens.Black, r)
@@ -388,7 +388,7 @@ Public Class Period
         Dim days() As Byte
         x = margeX + largeurYears
         days = getNumbers(1, 15)
-        For i = 0 To 20
+        For i = 0 To 21
             Dim r As New Rectangle(x, y, largeurCell, hauteurCell)
             Dim rf As New RectangleF(x, y, largeurCell, hauteurCell)
             e.DrawRectangle(Pens.Black, r)
@@ -406,7 +406,7 @@ Public Class Period
         y = y + hauteurCell
         days = getNumbers(16, 31)
         Dim f As Byte
-        For i = 0 To 20
+        For i = 0 To 21
             Dim r As New Rectangle(x, y, largeurCell, hauteurCell)
             Dim rf As New RectangleF(x, y, largeurCell, hauteurCell)
             e.DrawRectangle(Pens.Black, r)
@@ -483,9 +483,9 @@ Public Class Period
     Public Function getFirstLine() As String()
         Dim d() As String
         Dim i As Byte
-        ReDim d(20)
+        ReDim d(21)
         Dim first As Date = peldaNia.getAnySunday()
-        For i = 0 To 20
+        For i = 0 To 21
             d(i) = Left(parent.getDayOfWeek(first), 2)
             first = first.AddDays(1)
         Next

@@ -39,4 +39,51 @@ Public Class CalendarTests
         Assert.Null(peldaNia.Load(file))
     End Sub
 
+    ' January 2027: the 16th is a Saturday, so the second row runs from column 6 to the 31st in column 21.
+    <Fact>
+    Public Sub OneYearRangeDrawsItsGridWithThe31st()
+        Dim cal As New peldaNia
+        cal.from_ = 2027
+        cal.to_ = 2027
+        Dim page As New Bitmap(800, 60)
+        Dim g As Graphics = Graphics.FromImage(page)
+        g.Clear(Color.White)
+        Assert.Equal(17 + 1 + 34 + 1, cal.months(0).DrawCalendar(g, 0, 800))
+        Dim ink As Integer = 0
+        For x As Integer = Period.margeX + Period.largeurYears + 21 * Period.largeur + 2 To Period.margeX + Period.largeurYears + 22 * Period.largeur - 2
+            For y As Integer = 18 + 17 + 2 To 18 + 34 - 2
+                If page.GetPixel(x, y).G < 128 Then ink += 1
+            Next
+        Next
+        Assert.True(ink > 0, "the 31st is not drawn")
+    End Sub
+
+    <Fact>
+    Public Sub GridRules()
+        Dim cal As New peldaNia
+        ' 1 January falls on a Thursday in 2026 and 2037, on a Friday in 2027.
+        Dim p As New Period(2026, 1, cal)
+        Assert.True(p.SameCalendar(2037, 1))
+        Assert.False(p.SameCalendar(2027, 1))
+        Assert.False(p.SameCalendar(2037, 2))
+
+        p.AddYear(2028)
+        Assert.Equal("2026, 2028*", p.getYears())
+
+        ' February 2027 and 2044 start on a Monday; only 2044 has a 29th.
+        Dim february As New Period(2027, 2, cal)
+        Assert.False(february.AnyLeapYear())
+        Assert.DoesNotContain(CByte(29), february.getNumbers(16, 31))
+        february.AddYear(2044)
+        Assert.True(february.AnyLeapYear())
+        Assert.Contains(CByte(29), february.getNumbers(16, 31))
+
+        ' The header row runs over three weeks from Sunday with the calendar's own labels.
+        cal.daysOfTheWeek(1) = "Lu"
+        Dim header() As String = p.getFirstLine()
+        Assert.Equal(22, header.Length)
+        Assert.Equal("Su", header(0))
+        Assert.Equal("Lu", header(8))
+    End Sub
+
 End Class
