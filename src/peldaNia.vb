@@ -144,6 +144,9 @@ Public Class peldaNia
         Dim dl As New PrintDialog
         dl.Document = p
         If dl.ShowDialog = Windows.Forms.DialogResult.OK Then
+            ' Mono's PrintDialog leaves a printing controller on the document on OK, and the preview
+            ' keeps it: the pages would go to the printer and the preview would stay empty.
+            p.PrintController = New Drawing.Printing.StandardPrintController
             w.Document = p
             w.ShowDialog()
         End If

@@ -86,4 +86,41 @@ Public Class CalendarTests
         Assert.Equal("Lu", header(8))
     End Sub
 
+    ' Prints January as the preview's PrintPage handler does, on a 850 x 1100 page; gives the page.
+    Private Shared Function PrintJanuary(ByVal calendarName As String) As Bitmap
+        Dim cal As New peldaNia
+        cal.calendarName = calendarName
+        Dim page As New Bitmap(850, 1100)
+        Dim g As Graphics = Graphics.FromImage(page)
+        g.Clear(Color.White)
+        Dim bounds As New Rectangle(0, 0, 850, 1100)
+        cal.months(0).Print(New Drawing.Printing.PrintPageEventArgs(g, bounds, bounds, New Drawing.Printing.PageSettings), cal)
+        Return page
+    End Function
+
+    ' Counts the pixels of the page's box that match the test, and the width they span.
+    Private Shared Function Ink(ByVal page As Bitmap, ByVal box As Rectangle, ByVal test As Func(Of Color, Boolean), Optional ByRef span As Integer = 0) As Integer
+        Dim n As Integer = 0, left As Integer = box.Right, right As Integer = box.Left
+        For x As Integer = box.Left To box.Right - 1
+            For y As Integer = box.Top To box.Bottom - 1
+                If test(page.GetPixel(x, y)) Then n += 1 : left = Math.Min(left, x) : right = Math.Max(right, x)
+            Next
+        Next
+        span = right - left
+        Return n
+    End Function
+
+    <Fact>
+    Public Sub PrintDrawsHeaderDemoMarkAndGrid()
+        Dim dark As Func(Of Color, Boolean) = Function(c) c.G < 128 AndAlso c.R < 128
+        Dim named As Bitmap = PrintJanuary("Family")
+        Dim header As New Rectangle(0, 95, 850, 40)
+        Dim withName, monthOnly As Integer
+        Assert.True(Ink(named, header, dark, withName) > 0, "no header")
+        Ink(PrintJanuary(""), header, dark, monthOnly)
+        Assert.True(withName > monthOnly, "the calendar's name is not in the header")
+        Assert.True(Ink(named, New Rectangle(100, 150, 200, 60), Function(c) c.R > 200 AndAlso c.G < 60) > 0, "no red DEMO mark")
+        Assert.True(Ink(named, New Rectangle(0, 330, 850, 400), dark) > 0, "no grid")
+    End Sub
+
 End Class
