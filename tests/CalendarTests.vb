@@ -49,13 +49,9 @@ Public Class CalendarTests
         Dim g As Graphics = Graphics.FromImage(page)
         g.Clear(Color.White)
         Assert.Equal(17 + 1 + 34 + 1, cal.months(0).DrawCalendar(g, 0, 800))
-        Dim ink As Integer = 0
-        For x As Integer = Period.margeX + Period.largeurYears + 21 * Period.largeur + 2 To Period.margeX + Period.largeurYears + 22 * Period.largeur - 2
-            For y As Integer = 18 + 17 + 2 To 18 + 34 - 2
-                If page.GetPixel(x, y).G < 128 Then ink += 1
-            Next
-        Next
-        Assert.True(ink > 0, "the 31st is not drawn")
+        ' Inside the last cell of the second row.
+        Dim cell As New Rectangle(Period.margeX + Period.largeurYears + 21 * Period.largeur + 2, 18 + 17 + 2, Period.largeur - 3, 17 - 3)
+        Assert.True(Ink(page, cell, Function(c) c.G < 128) > 0, "the 31st is not drawn")
     End Sub
 
     <Fact>
