@@ -268,6 +268,7 @@ Public Class peldaNia
         If IO.File.Exists(dest) = False Then Return Nothing
 
         Dim binaryFormatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+        binaryFormatter.Binder = New CalendarBinder
         Dim cal As peldaNia
         Dim filestream As System.IO.FileStream
         Try
@@ -275,6 +276,7 @@ Public Class peldaNia
             cal = binaryFormatter.Deserialize(filestream)
             cal.fileName = dest
         Catch ex As Exception
+            MsgBox("Error opening the file : " & ex.Message)
             cal = Nothing
         Finally
             Try
@@ -285,6 +287,17 @@ Public Class peldaNia
 
         Return cal
     End Function
+
+    ' A calendar file may only name the types that a calendar is made of.
+    Private Class CalendarBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            For Each t As Type In New Type() {GetType(peldaNia), GetType(lanvoraMonth), GetType(lanvoraMonth()), GetType(Image), GetType(Bitmap)}
+                If t.FullName = typeName Then Return t
+            Next
+            Throw New System.Runtime.Serialization.SerializationException("Not a calendar : " & typeName)
+        End Function
+    End Class
 
 End Class
 

@@ -30,11 +30,25 @@ Public Class CalendarTests
         IO.File.Delete(file)
     End Sub
 
+    ' Another program's type, which notes when a file builds one.
+    <Serializable()> Public Class Stranger
+        Public Shared built As Boolean
+        <Runtime.Serialization.OnDeserializing()> Private Sub Building(ByVal context As Runtime.Serialization.StreamingContext)
+            built = True
+        End Sub
+    End Class
+
     <Fact>
     Public Sub LoadOfAnotherFileGivesNothing()
         Dim file As String = IO.Path.GetTempFileName()
         IO.File.WriteAllText(file, "not a calendar")
-        Assert.Null(peldaNia.Load(file))
+        Form1Tests.WhileModal(Nothing, Sub() Assert.Null(peldaNia.Load(file)), Sub(d) d.Close())
+        ' A file of another type: Load builds none of it.
+        Using s As New IO.FileStream(file, IO.FileMode.Create)
+            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(s, New Stranger)
+        End Using
+        Form1Tests.WhileModal(Nothing, Sub() Assert.Null(peldaNia.Load(file)), Sub(d) d.Close())
+        Assert.False(Stranger.built)
         IO.File.Delete(file)
         Assert.Null(peldaNia.Load(file))
     End Sub

@@ -15,7 +15,7 @@ Public Class Form1Tests
     End Sub
 
     ' Runs act; answer gets the first other window that opens meanwhile (a modal dialog).
-    Private Shared Sub WhileModal(ByVal main As Form, ByVal act As Action, ByVal answer As Action(Of Form))
+    Friend Shared Sub WhileModal(ByVal main As Form, ByVal act As Action, ByVal answer As Action(Of Form))
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms
