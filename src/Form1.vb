@@ -93,7 +93,7 @@ Public Class Form1
     ' Print
     Sub print()
 
-        ' The year spinners are only copied into cal here, so this must run before the preview.
+        ' The year spinners are copied into cal here and before saving.
         Me.majClass()
 
         Try
@@ -138,10 +138,12 @@ Public Class Form1
 
     ' Save
     Sub save()
+        Me.majClass()
         Me.cal.Save()
     End Sub
 
     Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
+        Me.majClass()
         Me.cal.saveAs()
     End Sub
 

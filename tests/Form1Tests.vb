@@ -87,6 +87,31 @@ Public Class Form1Tests
                  End Sub)
     End Sub
 
+    ' Answers a file dialog: the file's name in its name box (its one editable combo box), then its accept button.
+    Private Shared Sub AnswerFile(ByVal box As Control, ByVal file As String)
+        For Each c As Control In box.Controls
+            If c.GetType() Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = file
+            AnswerFile(c, file)
+        Next
+        If TypeOf box Is Form Then CType(CType(box, Form).AcceptButton, Button).PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub SaveAsThenSaveStoreTheYearSpinners()
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "years.peldania")
+        IO.File.Delete(file)
+        WithForm(Sub(f)
+                     f.year1.Value = 2030
+                     f.year2.Value = 2040
+                     WhileModal(f, Sub() f.MenuItem6.PerformClick(), Sub(d) AnswerFile(d, file))
+                     Assert.Equal(2030, peldaNia.Load(file).from_)
+                     f.year2.Value = 2050
+                     f.MenuItem5.PerformClick()
+                     Assert.Equal(2050, peldaNia.Load(file).to_)
+                 End Sub)
+        IO.File.Delete(file)
+    End Sub
+
     <Fact>
     Public Sub AboutShowsInfoAndOkCloses()
         WithForm(Sub(f)
