@@ -393,9 +393,9 @@ Public Class Period
 
         Dim fy As Integer = firstYear()
         If month = 2 And AnyLeapYear() Then
-            While Date.IsLeapYear(fy) = False
-                fy += 1
-            End While
+            For Each fy In years
+                If Date.IsLeapYear(fy) Then Exit For
+            Next
         End If
 
         e.DrawRectangle(Pens.Black, rYears)
@@ -463,9 +463,9 @@ Public Class Period
 
         Dim fy As Integer = firstYear()
         If month = 2 And AnyLeapYear() Then
-            While Date.IsLeapYear(fy) = False
-                fy += 1
-            End While
+            For Each fy In years
+                If Date.IsLeapYear(fy) Then Exit For
+            Next
         End If
         If t > DaysInMonth(fy) Then t = DaysInMonth(fy)
 

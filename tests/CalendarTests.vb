@@ -86,7 +86,8 @@ Public Class CalendarTests
         Assert.DoesNotContain(CByte(29), february.getNumbers(16, 31))
         february.AddYear(2044)
         Assert.True(february.AnyLeapYear())
-        Assert.Contains(CByte(29), february.getNumbers(16, 31))
+        ' Laid out as February 2044, Monday the 1st: the 29th is a Monday too.
+        Assert.Equal(CByte(29), february.getNumbers(16, 31)(15))
 
         ' The header row runs over three weeks from Sunday with the calendar's own labels.
         cal.daysOfTheWeek(1) = "Lu"
