@@ -71,8 +71,11 @@ Public Class Form1
             Try
                 ' Image.FromFile keeps the file locked while the image is in use.
                 Dim img As Image = System.Drawing.Image.FromFile(Me.OpenFileDialog1.FileName)
+                Dim old As Image = Me.currentMonth.pic
                 Me.currentMonth.pic = img
                 Me.majMonth()
+                ' Releases the file of the picture that this one replaces.
+                If Not IsNothing(old) Then old.Dispose()
             Catch ex As Exception
                 MsgBox("Error opening the file : " & ex.Message)
             End Try

@@ -184,7 +184,7 @@ Public Class peldaNia
                     Case DayOfWeek.Friday : Return "Freitag"
                     Case DayOfWeek.Monday : Return "Montag"
                     Case DayOfWeek.Saturday : Return "Samstag"
-                    Case DayOfWeek.Sunday : Return "Sontag"
+                    Case DayOfWeek.Sunday : Return "Sonntag"
                     Case DayOfWeek.Thursday : Return "Donnerstag"
                     Case DayOfWeek.Tuesday : Return "Dienstag"
                     Case DayOfWeek.Wednesday : Return "Mittwoch"
