@@ -66,26 +66,26 @@ Public Class peldaNia
             Dim brushCalendar As Brush = Brushes.Black
 
             Dim m As Byte = month
-            Dim searched As Boolean
+            Dim found As Boolean
             Dim periods(-1) As Period
             Dim p As Period
             Dim y As Integer
             'to get periods
             For y = parent.from_ To parent.to_
-                searched = False
+                found = False
                 If periods.GetLength(0) = 0 Then
                     AddPeriod(periods, y, m)
-                    searched = True
+                    found = True
                 Else
                     For Each p In periods
                         If p.SameCalendar(y, m) Then
                             p.AddYear(y)
-                            searched = True
+                            found = True
                             Exit For
                         End If
                     Next
                 End If
-                If Not searched Then
+                If Not found Then
                     'we add a new period
                     AddPeriod(periods, y, m)
                 End If
