@@ -36,11 +36,11 @@ Public Class peldaNia
             Dim hauteur As Integer
             Try
                 largeur = e.PageBounds.Width - 2 * margeX
-                hauteur = CInt((pic.Height / pic.Width) * CDbl(largeur))
+                hauteur = CInt((pic.Height / pic.Width) * largeur)
                 If hauteur > largeur Then
-                    margeX = CInt(CDbl(margeX) + (largeur / 4))
+                    margeX = CInt(margeX + largeur / 4)
                     largeur = CInt(largeur / 2)
-                    hauteur = CInt((pic.Height / pic.Width) * CDbl(largeur))
+                    hauteur = CInt((pic.Height / pic.Width) * largeur)
                     e.Graphics.DrawImage(pic, margeX, y, largeur, hauteur)
                 Else
                     e.Graphics.DrawImage(pic, margeX, y, largeur, hauteur)
@@ -62,10 +62,6 @@ Public Class peldaNia
         End Sub
 
         Public Function DrawCalendar(ByVal e As Drawing.Graphics, ByVal py As Integer, ByVal pageWidth As Integer) As Integer
-            Dim fontCalendar As New Font("Courier New", 10, FontStyle.Bold)
-            Dim brushCalendar As Brush = Brushes.Black
-
-            Dim m As Byte = month
             Dim found As Boolean
             Dim periods(-1) As Period
             Dim p As Period
@@ -74,11 +70,11 @@ Public Class peldaNia
             For y = parent.from_ To parent.to_
                 found = False
                 If periods.GetLength(0) = 0 Then
-                    AddPeriod(periods, y, m)
+                    AddPeriod(periods, y, month)
                     found = True
                 Else
                     For Each p In periods
-                        If p.SameCalendar(y, m) Then
+                        If p.SameCalendar(y, month) Then
                             p.AddYear(y)
                             found = True
                             Exit For
@@ -87,7 +83,7 @@ Public Class peldaNia
                 End If
                 If Not found Then
                     'we add a new period
-                    AddPeriod(periods, y, m)
+                    AddPeriod(periods, y, month)
                 End If
             Next
             Period.calcWidth(pageWidth)
@@ -125,7 +121,7 @@ Public Class peldaNia
         Dim d As DateTime = getAnySunday()
         Dim dw As DayOfWeek
         For dw = 0 To 6
-            daysOfTheWeek(dw) = Left(d.ToString("dddd"), 2) & ""
+            daysOfTheWeek(dw) = Left(d.ToString("dddd"), 2)
             d = d.AddDays(1)
         Next
     End Sub
@@ -408,7 +404,7 @@ Public Class Period
             Dim r As New Rectangle(x, y, largeurCell, hauteurCell)
             Dim rf As New RectangleF(x, y, largeurCell, hauteurCell)
             e.DrawRectangle(Pens.Black, r)
-            If Byte.Parse(days(i)) > 0 Then
+            If days(i) > 0 Then
                 If New Date(fy, month, days(i)).DayOfWeek = DayOfWeek.Sunday Then
                     e.DrawString(days(i).ToString.PadLeft(2), New Font("Courier New", 11, FontStyle.Bold), Brushes.Red, rf)
                 Else
@@ -426,7 +422,7 @@ Public Class Period
             Dim r As New Rectangle(x, y, largeurCell, hauteurCell)
             Dim rf As New RectangleF(x, y, largeurCell, hauteurCell)
             e.DrawRectangle(Pens.Black, r)
-            If Byte.Parse(days(i)) > 0 Then
+            If days(i) > 0 Then
                 Dim d As New Date(fy, month, days(i))
                 f = 11
                 Dim h As String = days(i).ToString.PadLeft(2)
