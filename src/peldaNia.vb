@@ -362,7 +362,7 @@ Public Class Period
         Dim x As Integer = margeX + largeurYears
         Dim i As Byte
 
-        Dim largeurCell As Integer = 25
+        Dim largeurCell As Integer = largeur
         Dim hauteurCell As Integer = 17
         Dim days() As String
 
